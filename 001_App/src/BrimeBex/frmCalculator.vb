@@ -94,8 +94,8 @@ Public Class frmCalculator
         Dim c As Double = -G1 ^ 2 * Elmod * Larv ^ 2 / 24
 
         If txLogs IsNot Nothing Then
-            txLogs.Text &= My.Resources.tx_c_result & B.ToString(My.Resources.ToStringDec) & My.Resources.tx_unit_with_newline
-            txLogs.Text &= My.Resources.tx_b_result & c.ToString(My.Resources.ToStringDec) & My.Resources.tx_unit_with_newline
+            txLogs.Text &= My.Resources.tx_b_result & B.ToString(My.Resources.ToStringDec) & My.Resources.tx_unit_with_newline
+            txLogs.Text &= My.Resources.tx_c_result & c.ToString(My.Resources.ToStringDec) & My.Resources.tx_unit_with_newline
         End If
 
 

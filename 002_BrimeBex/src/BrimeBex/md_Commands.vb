@@ -20,11 +20,11 @@ Public Class md_Commands
       ' A missing or non-boolean first argument leaves bFromLisp False.
       Try : bFromLisp = CBool(parameterArray(0).Value) : Catch : End Try
     End If
-    Dim iRes As DialogResult = CatenaryForm.Start_Catenary_Input(bFromLisp)
+    Dim iRes As DialogResult = SagLengthForm.PickPoints(bFromLisp)
     If iRes = DialogResult.OK Then
       ' Zeros fill the argument slots that l+GetCatenaryInput returns; this table has no elevation
       ' entry.
-      bReturn = Xdata_Functions.ResultBufferFromTable(New Object() {CatenaryForm.cGroup, CatenaryForm.cVariable, 0, 0, 0, 0, 0, 0, CatenaryForm.cType, CatenaryForm.cCoordinate, CatenaryForm.cDistance, CatenaryForm.cValue})
+      bReturn = Xdata_Functions.ResultBufferFromTable(New Object() {SagLengthForm.SpanPoints, SagLengthForm.OtherPoints, 0, 0, 0, 0, 0, 0, SagLengthForm.SourcePoints, SagLengthForm.OtherSourcePoints, SagLengthForm.CommandRunCount, SagLengthForm.DrawSagLines})
     End If
     Return bReturn
   End Function
@@ -46,25 +46,25 @@ Public Class md_Commands
       End Try
     End If
 
-    Dim tmp As New CatenaryForm
-    tmp.ExtendedInput = bExtendedInput
-    tmp.FromLisp = bFromLisp
-    tmp.FormIcon = tmp.Icon
+    Dim tmp As New SagLengthForm
+    tmp.CountRuns = bExtendedInput
+    tmp.UseArchitectureUnits = bFromLisp
+    tmp.CustomIcon = tmp.Icon
 
     Dim iRes As DialogResult = Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(tmp)
     If iRes = DialogResult.OK Then
       With tmp
-        Dim bArgT As ArgumentType = .ArgumentType
+        Dim bArgT As ArgumentType = .SelectedArgumentType
         ' ThermalSag reaches the script as InclineSag, but settings store the actual choice.
-        If .ArgumentType = ArgumentType.ThermalSag Then bArgT = ArgumentType.InclineSag
-        Dim bArray() As Object = {CatenaryForm.cGroup, CatenaryForm.cVariable, CInt(bArgT), .ArgumentValue, .NumberOfLines,
-            .Increment, .Diameter, CInt(.ArgumentTypeOther), CatenaryForm.cType, CatenaryForm.cCoordinate, CatenaryForm.cDistance, CatenaryForm.cValue, CatenaryForm.cElevation}
+        If .SelectedArgumentType = ArgumentType.ThermalSag Then bArgT = ArgumentType.InclineSag
+        Dim bArray() As Object = {SagLengthForm.SpanPoints, SagLengthForm.OtherPoints, CInt(bArgT), .ArgumentValue, .LineCount,
+            .Increment, .Diameter, CInt(.OtherArgumentType), SagLengthForm.SourcePoints, SagLengthForm.OtherSourcePoints, SagLengthForm.CommandRunCount, SagLengthForm.DrawSagLines, SagLengthForm.DrawOneFourthSagLines}
         ' Settings are saved only on OK, apart from the diameter saved on a gallery exit.
         With My.Settings
-          .ArgumentType = CInt(tmp.ArgumentType)
-          .ArgumentTypeOther = CInt(tmp.ArgumentTypeOther)
+          .ArgumentType = CInt(tmp.SelectedArgumentType)
+          .ArgumentTypeOther = CInt(tmp.OtherArgumentType)
           .ArgumentValue = tmp.ArgumentValue
-          .NumberOfLines = tmp.NumberOfLines
+          .NumberOfLines = tmp.LineCount
           .Increment = tmp.Increment
           .Diameter = tmp.Diameter
           .Save()
@@ -72,13 +72,13 @@ Public Class md_Commands
 
         bReturn = Xdata_Functions.ResultBufferFromTable(bArray)
       End With
-    ElseIf tmp.FromGallery Then
+    ElseIf tmp.IsCancelled Then
       With My.Settings
         .Diameter = tmp.Diameter
         .Save()
       End With
       ' A gallery exit returns the gallery key; any other cancel returns the initial value.
-      bReturn = New TypedValue(5005, ba.ActivationKeys.GalleryKey())
+      bReturn = New TypedValue(5005, App.Text.StringTable.GetFragment153())
     End If
     Return bReturn
   End Function

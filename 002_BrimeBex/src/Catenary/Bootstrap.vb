@@ -7,7 +7,7 @@ Friend Class Bootstrap
   End Sub
   Public Shared Sub Start()
     ' Activates the licence with the product key on every Start call.
-    Commons4.Activate(ba.ActivationKeys.ProductKey())
+    Commons4.Activate(App.Text.StringTable.GetFragment152())
   End Sub
 
 End Class
