@@ -1,0 +1,41 @@
+''' <summary>
+''' Runs the plug-in as the CAD host does: loaded and started once (behind its licence check), then
+''' called with a LISP line while the command line reads the given input lines.
+''' </summary>
+Friend Module TestHost
+
+    Private started As Boolean
+
+    ''' <summary>Clears what one command leaves to the next: the saved settings and the shared picks.</summary>
+    Friend Sub Reset()
+        My.Settings.Reset()
+        SagLengthForm.SpanPoints = New List(Of Point3d)
+        SagLengthForm.SourcePoints = New List(Of Point3d)
+        SagLengthForm.OtherPoints = New List(Of Point3d)
+        SagLengthForm.OtherSourcePoints = New List(Of Point3d)
+        SagLengthForm.IsPickingOtherPoints = False
+        SagLengthForm.CommandRunCount = 0
+        SagLengthForm.DrawSagLines = True
+    End Sub
+
+    Friend Function Run(lispCall As String, ParamArray inputLines As String()) As String
+        If Not started Then Host.Load(GetType(md_Commands).Assembly.Location)
+        started = True
+        Console.SetIn(New IO.StringReader(String.Join(vbLf, inputLines)))
+        Return Host.Evaluate(lispCall)
+    End Function
+
+    ''' <summary>Once a visible form of type T is open (such as a modal dialog), acts on it as a user would.</summary>
+    Friend Sub WhenShown(Of T As Form)(action As Action(Of T))
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                If f Is Nothing Then Return
+                timer.Dispose()
+                action(f)
+            End Sub
+        timer.Start()
+    End Sub
+
+End Module
