@@ -2,7 +2,7 @@ Public Class CalculatorTests
 
     <Fact>
     Public Sub AnalysisLogsTheThermalSag()
-        My.Settings.Reset()
+        TestHost.Reset()
         Using calc As New frmCalculator With {.InputSpan = 15}
             calc.Show()
             calc.SpanBox.Text = "15"

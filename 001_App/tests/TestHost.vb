@@ -6,8 +6,13 @@ Friend Module TestHost
 
     Private started As Boolean
 
+    ''' <summary>The message boxes shown since the last Reset, each answered at once.</summary>
+    Friend Messages As MessageWatch
+
     ''' <summary>Clears what one command leaves to the next: the saved settings and the shared picks.</summary>
     Friend Sub Reset()
+        Messages?.Dispose()
+        Messages = New MessageWatch
         My.Settings.Reset()
         SagLengthForm.SpanPoints = New List(Of Point3d)
         SagLengthForm.SourcePoints = New List(Of Point3d)
@@ -34,8 +39,33 @@ Friend Module TestHost
                 If f Is Nothing Then Return
                 timer.Dispose()
                 action(f)
+                ' A dialog that the action left open would wait forever.
+                If f.Visible Then f.Close()
             End Sub
         timer.Start()
     End Sub
 
 End Module
+
+''' <summary>Answers (closes) every message box shown while it lives, and counts them.</summary>
+Friend Class MessageWatch
+    Implements IDisposable
+
+    Public Count As Integer
+    Private ReadOnly timer As New Timer With {.Interval = 50}
+
+    Public Sub New()
+        AddHandler timer.Tick,
+            Sub()
+                For Each box In Application.OpenForms.OfType(Of Form)().Where(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm").ToList()
+                    Count += 1
+                    box.Close()
+                Next
+            End Sub
+        timer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        timer.Dispose()
+    End Sub
+End Class
