@@ -1,6 +1,6 @@
 ''' <summary>
-''' Runs the plug-in as the CAD host does: loaded and started once (behind its licence check), then
-''' called with a LISP line while the command line reads the given input lines.
+''' Runs the plug-in as the CAD host does: loaded and started once (behind its licence check) before
+''' any test, then called with a LISP line while the command line reads the given input lines.
 ''' </summary>
 Friend Module TestHost
 
@@ -11,6 +11,8 @@ Friend Module TestHost
 
     ''' <summary>Clears what one command leaves to the next: the saved settings and the shared picks.</summary>
     Friend Sub Reset()
+        If Not started Then Host.Load(GetType(md_Commands).Assembly.Location)
+        started = True
         Messages?.Dispose()
         Messages = New MessageWatch
         My.Settings.Reset()
@@ -24,8 +26,6 @@ Friend Module TestHost
     End Sub
 
     Friend Function Run(lispCall As String, ParamArray inputLines As String()) As String
-        If Not started Then Host.Load(GetType(md_Commands).Assembly.Location)
-        started = True
         Console.SetIn(New IO.StringReader(String.Join(vbLf, inputLines)))
         Return Host.Evaluate(lispCall)
     End Function

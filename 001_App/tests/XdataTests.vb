@@ -1,5 +1,9 @@
 Public Class XdataTests
 
+    Public Sub New()
+        TestHost.Reset()
+    End Sub
+
     <Fact>
     Public Sub TableBecomesLispValues()
         Dim points As New List(Of Point3d) From {New Point3d(1, 2, 3), New Point3d(4, 5, 6)}
