@@ -5,7 +5,6 @@ Public Class CalculatorTests
         TestHost.Reset()
         Using calc As New frmCalculator With {.InputSpan = 15}
             calc.Show()
-            calc.SpanBox.Text = "15"
             calc.CrossSectionBox.Text = "46.883"
             calc.SelfWeightBox.Text = "1.521"
             calc.ElasticModulusBox.Text = "15946"

@@ -11,7 +11,7 @@ Public Class DialogRuleTests
         SagLengthForm.RecomputeSpan()
         Using f As New SagLengthForm
             f.Show()
-            Console.SetIn(New IO.StringReader(String.Join(vbLf, "60,5", "25,20", "25,5", "")))
+            TestHost.Feed("60,5", "25,20", "25,5", "")
             f.Pick3rdPointsButton.PerformClick()
             Assert.Equal(2, TestHost.Messages.Count)
         End Using
@@ -60,7 +60,7 @@ Public Class DialogRuleTests
             f.CountBox.Text = "0"
             f.OkButton.PerformClick()
             Assert.Equal(2, TestHost.Messages.Count)
-            Console.SetIn(New IO.StringReader(""))
+            TestHost.Feed()
             f.Pick3rdPointsButton.PerformClick()
             f.OkButton.PerformClick()
             Assert.Equal(3, TestHost.Messages.Count)

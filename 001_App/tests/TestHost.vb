@@ -26,9 +26,14 @@ Friend Module TestHost
     End Sub
 
     Friend Function Run(lispCall As String, ParamArray inputLines As String()) As String
-        Console.SetIn(New IO.StringReader(String.Join(vbLf, inputLines)))
+        Feed(inputLines)
         Return Host.Evaluate(lispCall)
     End Function
+
+    ''' <summary>Sets the lines the command line reads next.</summary>
+    Friend Sub Feed(ParamArray inputLines As String())
+        Console.SetIn(New IO.StringReader(String.Join(vbLf, inputLines)))
+    End Sub
 
     ''' <summary>Once a visible form of type T is open (such as a modal dialog), acts on it as a user would.</summary>
     Friend Sub WhenShown(Of T As Form)(action As Action(Of T))
