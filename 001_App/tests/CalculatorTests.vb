@@ -23,4 +23,26 @@ Public Class CalculatorTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CommaDecimalLocaleKeepsTheFractions()
+        TestHost.Reset()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Using first As New frmCalculator
+                first.Show()
+                first.CrossSectionBox.Text = "50.5"
+                first.OkButton.PerformClick()
+            End Using
+            Using calc As New frmCalculator
+                calc.SetInputSpan(New Point3d(0, 0, 0), New Point3d(15500, 0, 0))
+                calc.Show()
+                Assert.Equal(50.5, Val(calc.CrossSectionBox.Text))
+                Assert.Contains(My.Resources.tx_span & "15,5000", calc.LogBox.Text)
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
 End Class

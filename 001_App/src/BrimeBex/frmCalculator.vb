@@ -37,7 +37,7 @@ Public Class frmCalculator
         ' Horizontal distance only, so the height difference is ignored. Dividing by 1000 gives
         ' the span in metres: points (0,0,0) and (9000,12000,500) give 15.
         InputSpan = Sqrt(v.X ^ 2 + v.Y ^ 2) / 1000
-        SpanBox.Text = InputSpan.ToString(My.Resources.ToStringDec)
+        SpanBox.Text = InputSpan.ToString(My.Resources.ToStringDec, Globalization.CultureInfo.InvariantCulture)
 
     End Sub
 
@@ -246,9 +246,9 @@ Public Class frmCalculator
                             Dim txt = TryCast(c, TextBox)
                             If txt IsNot Nothing Then
                                 If txt.Name = txName Then
-                                    ' Option Strict is off here, so the Double becomes text
-                                    ' implicitly. Exit For leaves only the innermost loop.
-                                    txt.Text = _values(txName)
+                                    ' Written in invariant form, as Val reads it back. Exit For
+                                    ' leaves only the innermost loop.
+                                    txt.Text = _values(txName).ToString(Globalization.CultureInfo.InvariantCulture)
                                     Exit For
                                 End If
                             End If
@@ -273,7 +273,7 @@ Public Class frmCalculator
         ' Settings are loaded before the first calculation so it uses the restored values.
         LoadSettings()
 
-        SpanBox.Text = InputSpan.ToString(My.Resources.ToStringDec)
+        SpanBox.Text = InputSpan.ToString(My.Resources.ToStringDec, Globalization.CultureInfo.InvariantCulture)
         LogBox.Text = My.Resources.tx_analyzing_results
         cmdCal_Click(Nothing, Nothing)
     End Sub

@@ -611,7 +611,7 @@ Friend Class SagLengthForm
 
             LengthRadio.Checked = False
             SagRadio.Checked = False
-            SagRadio2.Checked = False
+            InclineSagRadio.Checked = False
         Else
 
             Pick3rdPointsButton.Text = StringTable.GetFragment92()
@@ -845,13 +845,17 @@ Friend Class SagLengthForm
 
             bResult = calculator.ShowDialog()
 
-            If bResult = DialogResult.Cancel Then Return
+            If bResult = DialogResult.Cancel Then
+                calculator.Dispose()
+                Return
+            End If
 
             ' The span lists are cut to their first two points and the other points are dropped
             ' before drawing.
             UpdateThermalSag()
 
             Dim temp = Val(calculator.SpanBox.Text)
+            calculator.Dispose()
 
             ' The calculator result is multiplied by 1000 before it is stored.
             ArgumentValue = frmCalculator.CalculateThermalSag(frmCalculator._currentArgs, temp, Nothing) * 1000
