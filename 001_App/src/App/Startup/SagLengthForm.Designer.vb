@@ -58,7 +58,7 @@ Partial Class SagLengthForm
         Me.ContinuousPickButton = New System.Windows.Forms.Button()
         Me.ThirdPicture = New System.Windows.Forms.PictureBox()
         Me.HeaderPicture = New System.Windows.Forms.PictureBox()
-        Me.DrawSagLinesCheck = New System.Windows.Forms.CheckBox()
+        Me.OneFourthSagLinesCheck = New System.Windows.Forms.CheckBox()
         Me.InputGroup.SuspendLayout()
         Me.SecondGroup.SuspendLayout()
         CType(Me.SecondPicture, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -394,15 +394,15 @@ Partial Class SagLengthForm
         Me.HeaderPicture.TabIndex = 2
         Me.HeaderPicture.TabStop = False
         '
-        'DrawSagLinesCheck
+        'OneFourthSagLinesCheck
         '
-        Me.DrawSagLinesCheck.AutoSize = True
-        Me.DrawSagLinesCheck.Location = New System.Drawing.Point(427, 403)
-        Me.DrawSagLinesCheck.Name = StringTable.GetFragment118()
-        Me.DrawSagLinesCheck.Size = New System.Drawing.Size(232, 17)
-        Me.DrawSagLinesCheck.TabIndex = 6
-        Me.DrawSagLinesCheck.Text = StringTable.GetFragment119()
-        Me.DrawSagLinesCheck.UseVisualStyleBackColor = True
+        Me.OneFourthSagLinesCheck.AutoSize = True
+        Me.OneFourthSagLinesCheck.Location = New System.Drawing.Point(427, 403)
+        Me.OneFourthSagLinesCheck.Name = StringTable.GetFragment118()
+        Me.OneFourthSagLinesCheck.Size = New System.Drawing.Size(232, 17)
+        Me.OneFourthSagLinesCheck.TabIndex = 6
+        Me.OneFourthSagLinesCheck.Text = StringTable.GetFragment119()
+        Me.OneFourthSagLinesCheck.UseVisualStyleBackColor = True
         '
         'SagLengthForm
         '
@@ -412,7 +412,7 @@ Partial Class SagLengthForm
         MyBase.CancelButton = Me.CancelButton
         Me.ClientSize = New System.Drawing.Size(800, 677)
         Me.Controls.Add(Me.ContinuousPickButton)
-        Me.Controls.Add(Me.DrawSagLinesCheck)
+        Me.Controls.Add(Me.OneFourthSagLinesCheck)
         Me.Controls.Add(Me.SagLinesCheck)
         Me.Controls.Add(Me.ThirdGroup)
         Me.Controls.Add(Me.PointsLabel)
@@ -476,6 +476,6 @@ Partial Class SagLengthForm
     Friend WithEvents SagLinesCheck As System.Windows.Forms.CheckBox
     Friend WithEvents ContinuousPickButton As System.Windows.Forms.Button
     Friend WithEvents ThermalSagRadio As System.Windows.Forms.RadioButton
-    Friend WithEvents DrawSagLinesCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents OneFourthSagLinesCheck As System.Windows.Forms.CheckBox
 End Class
 End Namespace

@@ -38,19 +38,19 @@ Friend Class SagLengthForm
 
     Friend UseArchitectureUnits As Boolean
 
-    Private argNum1 As NumericTextBox
+    Private argumentValueNumber As NumericTextBox
 
-    Private argNum2 As NumericTextBox
+    Private incrementNumber As NumericTextBox
 
-    Private argNum4 As NumericTextBox
+    Private diameterNumber As NumericTextBox
 
-    Private argNum3 As NumericTextBox
+    Private countNumber As NumericTextBox
 
     Public Shared CommandRunCount As Integer
 
     Public CustomIcon As Icon
 
-    Private Shared first3PointPick As Boolean
+    Private Shared spanIs3D As Boolean
 
     Private TrueSpan As Double
 
@@ -60,7 +60,7 @@ Friend Class SagLengthForm
 
     Public IsCancelled As Boolean
 
-    Private Shared cmPoint As Point3d?
+    Private Shared nextStartPoint As Point3d?
 
     Public Shared SpanPoints As New List(Of Point3d)
 
@@ -84,27 +84,23 @@ Friend Class SagLengthForm
 
         Text += StringTable.GetFragment123() & My.Application.Info.Version.ToString
 
-        Dim sett = My.Settings
+        SelectedArgumentType = My.Settings.ArgumentType
+        OtherArgumentType = My.Settings.ArgumentTypeOther
+        ArgumentValue = My.Settings.ArgumentValue
+        LineCount = My.Settings.NumberOfLines
+        Increment = My.Settings.Increment
+        Diameter = My.Settings.Diameter
 
-        SelectedArgumentType = sett.ArgumentType
-        OtherArgumentType = sett.ArgumentTypeOther
-        ArgumentValue = sett.ArgumentValue
-        LineCount = sett.NumberOfLines
-        Increment = sett.Increment
-        Diameter = sett.Diameter
-
-        sett = Nothing
-
-        ' Matches argNum3.MinValue, which is 1.
+        ' Matches countNumber.MinValue, which is 1.
         If LineCount <= 0 Then LineCount = 1
 
-        first3PointPick = SourcePoints IsNot Nothing
+        spanIs3D = SourcePoints IsNot Nothing
 
         FillForm()
 
         FillCalculatedControls()
 
-        ' In other-point mode the main radios stay unchecked, because CheckThermalSag(True) clears
+        ' In other-point mode the main radios stay unchecked, because SetOtherPointMode(True) clears
         ' them.
         If Not IsPickingOtherPoints Then
             Select Case SelectedArgumentType
@@ -137,19 +133,19 @@ Friend Class SagLengthForm
         End Select
 
         ' This must come after FillCalculatedControls, which creates the NumericTextBox wrappers.
-        argNum1.Value = ArgumentValue
-        argNum3.Value = LineCount
-        argNum2.Value = Increment
-        argNum4.Value = Diameter
+        argumentValueNumber.Value = ArgumentValue
+        countNumber.Value = LineCount
+        incrementNumber.Value = Increment
+        diameterNumber.Value = Diameter
 
         SagLinesCheck.Checked = DrawSagLines
-        DrawSagLinesCheck.Checked = DrawOneFourthSagLines
+        OneFourthSagLinesCheck.Checked = DrawOneFourthSagLines
 
         UpdateTextAfterChange()
 
         ' Carried-over other points put the form back into other-point mode.
         If OtherPoints.Count > 0 Then
-            CheckThermalSag(True)
+            SetOtherPointMode(True)
             UpdateText()
         End If
 
@@ -200,36 +196,36 @@ Friend Class SagLengthForm
 
     Private Sub FillCalculatedControls()
         ' Fill the args
-        argNum1 = New NumericTextBox(ArgumentValueBox)
-        argNum2 = New NumericTextBox(IncrementBox)
-        argNum3 = New NumericTextBox(CountBox)
-        argNum4 = New NumericTextBox(DiameterBox)
+        argumentValueNumber = New NumericTextBox(ArgumentValueBox)
+        incrementNumber = New NumericTextBox(IncrementBox)
+        countNumber = New NumericTextBox(CountBox)
+        diameterNumber = New NumericTextBox(DiameterBox)
 
         'Precision
         If UseArchitectureUnits Then
-            argNum1.Precision = 16
-            argNum2.Precision = 16
+            argumentValueNumber.Precision = 16
+            incrementNumber.Precision = 16
             'Symbols
-            argNum1.Format = NumericTextBox.NumberFormat.Architecture
-            argNum2.Format = NumericTextBox.NumberFormat.Architecture
+            argumentValueNumber.Format = NumericTextBox.NumberFormat.Architecture
+            incrementNumber.Format = NumericTextBox.NumberFormat.Architecture
         Else
-            argNum1.Precision = 2
-            argNum2.Precision = 2
+            argumentValueNumber.Precision = 2
+            incrementNumber.Precision = 2
         End If
 
-        argNum3.Precision = 0
-        argNum4.Precision = 2
+        countNumber.Precision = 0
+        diameterNumber.Precision = 2
 
         ' Input values
-        argNum1.MinValue = 0
-        argNum2.MinValue = 0
-        argNum3.MinValue = 1
-        argNum4.MinValue = 0
+        argumentValueNumber.MinValue = 0
+        incrementNumber.MinValue = 0
+        countNumber.MinValue = 1
+        diameterNumber.MinValue = 0
 
         'Msg Show error
-        argNum3.ErrMsgShow = True
-        argNum4.ErrMsgShow = True
-        argNum2.ErrMsgShow = True
+        countNumber.ErrMsgShow = True
+        diameterNumber.ErrMsgShow = True
+        incrementNumber.ErrMsgShow = True
     End Sub
 
     ''' <summary>
@@ -256,9 +252,9 @@ Friend Class SagLengthForm
         End Select
 
         ' This overwrites the minimum on every call, so it always follows the current span.
-        argNum1.MinValue = d
+        argumentValueNumber.MinValue = d
 
-        Return argNum1.IsValid()
+        Return argumentValueNumber.IsValid()
     End Function
 
     ''' <summary>
@@ -266,7 +262,7 @@ Friend Class SagLengthForm
     ''' non-OK result, including Enter with AllowNone, ends the loop. The form is hidden so the
     ''' editor gets the input.
     ''' </summary>
-    Private Sub Pick3rdPoints(sender As Object, e As EventArgs) Handles PickPointsButton.Click
+    Private Sub PickSpanPoints(sender As Object, e As EventArgs) Handles PickPointsButton.Click
 
         Dim da As Document
 
@@ -333,9 +329,9 @@ Friend Class SagLengthForm
     ''' the elevation. Example: (0,0,10) then (30,40,12) gives (0,10) then (50,12). There must be at
     ''' least two points.
     ''' </summary>
-    Private Shared Sub Get3DVisible3rdPoints()
+    Private Shared Sub UnfoldSpanPoints()
         ' from the picked 3D points to 2D span points
-        If Not first3PointPick Then
+        If Not spanIs3D Then
             ' Nothing marks a flat pick. The thermal sag branch in BtnCalculate tests for this.
             SourcePoints = Nothing
             Return
@@ -345,43 +341,40 @@ Friend Class SagLengthForm
         ' the original picks survive.
         SourcePoints = SpanPoints
 
-        Dim xList As New List(Of Double)()
+        Dim elevations As New List(Of Double)()
 
-        Dim WDList As New List(Of Double)()
+        Dim distances As New List(Of Double)()
 
-        WDList.Add(0)
+        distances.Add(0)
 
         ' Prepare List to show 3DVisible 2D points
-        Dim intFromPt As Point3d
+        Dim previousPoint As Point3d
 
         For Each p In SpanPoints
-            xList.Add(p.Z)
-            If xList.Count >= 2 Then
+            elevations.Add(p.Z)
+            If elevations.Count >= 2 Then
                 Dim p1 = New Point3d(p.X, p.Y, 0)
 
-                Dim p2 = New Point3d(intFromPt.X, intFromPt.Y, 0)
+                Dim p2 = New Point3d(previousPoint.X, previousPoint.Y, 0)
 
-                Dim dw As Double = p1.DistanceTo(p2)
-
-                WDList.Add(dw)
+                distances.Add(p1.DistanceTo(p2))
             End If
 
-            intFromPt = p
+            previousPoint = p
         Next
 
         SpanPoints = New List(Of Point3d)()
 
-        Dim intTotal As Double = 0.0
+        Dim total As Double = 0.0
 
         Dim index As Integer
 
-        For Each dz As Double In xList
-            Dim dx As Double = WDList(index) + intTotal
+        For Each dz As Double In elevations
+            Dim dx As Double = distances(index) + total
 
-            Dim tP = New Point3d(dx, dz, 0)
-            SpanPoints.Add(tP)
+            SpanPoints.Add(New Point3d(dx, dz, 0))
 
-            intTotal = dx
+            total = dx
 
             index += 1
 
@@ -420,10 +413,10 @@ Friend Class SagLengthForm
             If ppa.Count() = 1 Then
                 tt = New Point3d(ppa(0).X, ppa(0).Y, 0)
             Else
-                Dim tell2 As Integer
+                Dim lower As Integer
                 ' Of two intersections, the one with the lower Y is used.
-                If ppa(0).Y < ppa(1).Y Then tell2 = 0 Else tell2 = 1
-                tt = New Point3d(ppa(tell2).X, ppa(tell2).Y, 0)
+                If ppa(0).Y < ppa(1).Y Then lower = 0 Else lower = 1
+                tt = New Point3d(ppa(lower).X, ppa(lower).Y, 0)
             End If
         End If
 
@@ -482,7 +475,7 @@ Friend Class SagLengthForm
             If Me.FormLoadComplete Then
                 RecomputeSpan()
 
-                If first3PointPick Then OtherPointsLabel.Text &= StringTable.GetFragment135()
+                If spanIs3D Then OtherPointsLabel.Text &= StringTable.GetFragment135()
 
                 UpdateText()
 
@@ -527,12 +520,12 @@ Friend Class SagLengthForm
 
         ' A span counts as 3D if either end has an elevation beyond 0.001.
         If Math.Abs(FirstSpanPoint.Z) > 0.001 Or Math.Abs(SecondSpanPoint.Z) > 0.001 Then
-            first3PointPick = True
+            spanIs3D = True
         Else
-            first3PointPick = False
+            spanIs3D = False
         End If
 
-        Get3DVisible3rdPoints()
+        UnfoldSpanPoints()
 
         Checkpoints3DTo2D()
 
@@ -566,26 +559,22 @@ Friend Class SagLengthForm
     Private Sub opLength_CheckedChanged(sender As Object, e As EventArgs) Handles LengthRadio.CheckedChanged
         If Not LengthRadio.Checked Then Return
         ArgumentLabel.Text = LengthRadio.Text & StringTable.GetFragment137() & RoundInput(TrueSpan) & StringTable.GetFragment138()
-        CheckThermalSag(False)
+        SetOtherPointMode(False)
     End Sub
 
     Private Sub opSag_CheckedChanged(sender As Object, e As EventArgs) Handles SagRadio.CheckedChanged
         If Not SagRadio.Checked Then Return
 
-        Dim str As String = SagRadio.Text & StringTable.GetFragment137() & RoundInput(TrueSag) & StringTable.GetFragment138()
-
-        ArgumentLabel.Text = str
-        CheckThermalSag(False)
+        ArgumentLabel.Text = SagRadio.Text & StringTable.GetFragment137() & RoundInput(TrueSag) & StringTable.GetFragment138()
+        SetOtherPointMode(False)
     End Sub
 
     Private Sub opInclineSag_CheckedChanged(sender As Object, e As EventArgs) Handles InclineSagRadio.CheckedChanged
 
         If Not InclineSagRadio.Checked Then Return
 
-        Dim str As String = InclineSagRadio.Text & StringTable.GetFragment137() & RoundInput(TrueInclinedSag) & StringTable.GetFragment138()
-
-        ArgumentLabel.Text = str
-        CheckThermalSag(False)
+        ArgumentLabel.Text = InclineSagRadio.Text & StringTable.GetFragment137() & RoundInput(TrueInclinedSag) & StringTable.GetFragment138()
+        SetOtherPointMode(False)
     End Sub
 
     Private Function RoundInput(n As Double) As String
@@ -600,7 +589,7 @@ Friend Class SagLengthForm
     ''' True enters other-point mode: the value, count and increment boxes are disabled and the main
     ''' radios cleared. False leaves it and drops all other points.
     ''' </summary>
-    Private Sub CheckThermalSag(bCheck As Boolean)
+    Private Sub SetOtherPointMode(bCheck As Boolean)
         ' Disable all other fields
         ArgumentValueBox.Enabled = Not bCheck
         CountBox.Enabled = Not bCheck
@@ -626,7 +615,7 @@ Friend Class SagLengthForm
     ''' </summary>
     Private Sub btnPick_Click(sender As Object, e As EventArgs) Handles Pick3rdPointsButton.Click
 
-        CheckThermalSag(True)
+        SetOtherPointMode(True)
 
         Dim pp As PromptPointOptions
 
@@ -674,7 +663,7 @@ Friend Class SagLengthForm
         Dim pickList As List(Of Point3d) = OtherPoints
         ' OtherPoints already holds projected points. In 3D mode the raw picks are projected again
         ' against the current span.
-        If first3PointPick Then pickList = OtherSourcePoints
+        If spanIs3D Then pickList = OtherSourcePoints
 
         ' New lists are assigned rather than cleared, because pickList may be the old OtherPoints.
         ' DoPick3DPoint fills the new lists while the old one is being enumerated.
@@ -701,7 +690,7 @@ Friend Class SagLengthForm
         Dim oldP As Point3d = p
 
         ' Point could be in false coordinates
-        If first3PointPick Then
+        If spanIs3D Then
             p = GetTrue3rdPoint(oldP)
         End If
 
@@ -732,7 +721,7 @@ Friend Class SagLengthForm
         Else
             OtherPoints.Add(p)
 
-            If first3PointPick Then OtherSourcePoints.Add(oldP)
+            If spanIs3D Then OtherSourcePoints.Add(oldP)
 
         End If
 
@@ -753,11 +742,8 @@ Friend Class SagLengthForm
     End Sub
 
     Private Sub Check3rdPointsEnabled()
-        Dim b As Boolean
-
-        b = SpanPoints.Count > 2
         ' Enable Other points
-        SecondGroup.Enabled = b
+        SecondGroup.Enabled = SpanPoints.Count > 2
     End Sub
 
     ''' <summary>
@@ -769,9 +755,7 @@ Friend Class SagLengthForm
         LineCount = CInt(Math.Abs(Val(CountBox.Text)))
 
         If Not IsPickingOtherPoints Then
-            Dim bMinValue As Boolean = CheckMinValue()
-
-            If Not bMinValue Then
+            If Not CheckMinValue() Then
                 MessageBox.Show(StringTable.GetFragment147(), My.Application.Info.ProductName)
                 ArgumentValueBox.Focus()
 
@@ -798,12 +782,12 @@ Friend Class SagLengthForm
             End If
         End If
 
-        ArgumentValue = argNum1.Value
+        ArgumentValue = argumentValueNumber.Value
 
         SelectedArgumentType = GetSelectedArgumentType()
         Diameter = Val(DiameterBox.Text)
 
-        Increment = argNum2.Value
+        Increment = incrementNumber.Value
 
         If LengthRadio2.Checked Then
             OtherArgumentType = md_Commands.ArgumentType.Length
@@ -820,32 +804,28 @@ Friend Class SagLengthForm
 
         DrawSagLines = SagLinesCheck.Checked
 
-        DrawOneFourthSagLines = DrawSagLinesCheck.Checked
+        DrawOneFourthSagLines = OneFourthSagLinesCheck.Checked
 
         If ThermalSagRadio.Checked Then
             Dim calculator As frmCalculator
             calculator = New frmCalculator()
 
-            Dim pt As Point3d
-            Dim _1_4_pt As Point3d
+            Dim endPoint As Point3d
+            Dim startPoint As Point3d
             ' With a 3D span the raw end picks are used. Otherwise the second end is moved to the
             ' first end's Y and Z.
             If SourcePoints IsNot Nothing Then
-                _1_4_pt = SourcePoints(0)
-                pt = SourcePoints(1)
+                startPoint = SourcePoints(0)
+                endPoint = SourcePoints(1)
             Else
-                _1_4_pt = SpanPoints(0)
-                pt = SpanPoints(1)
-                pt = New Point3d(pt.X, _1_4_pt.Y, _1_4_pt.Z)
+                startPoint = SpanPoints(0)
+                endPoint = SpanPoints(1)
+                endPoint = New Point3d(endPoint.X, startPoint.Y, startPoint.Z)
             End If
 
-            calculator.SetInputSpan(_1_4_pt, pt)
+            calculator.SetInputSpan(startPoint, endPoint)
 
-            Dim bResult As DialogResult
-
-            bResult = calculator.ShowDialog()
-
-            If bResult = DialogResult.Cancel Then
+            If calculator.ShowDialog() = DialogResult.Cancel Then
                 calculator.Dispose()
                 Return
             End If
@@ -854,11 +834,11 @@ Friend Class SagLengthForm
             ' before drawing.
             UpdateThermalSag()
 
-            Dim temp = Val(calculator.SpanBox.Text)
+            Dim span = Val(calculator.SpanBox.Text)
             calculator.Dispose()
 
             ' The calculator result is multiplied by 1000 before it is stored.
-            ArgumentValue = frmCalculator.CalculateThermalSag(frmCalculator._currentArgs, temp, Nothing) * 1000
+            ArgumentValue = frmCalculator.CalculateThermalSag(frmCalculator._currentArgs, span, Nothing) * 1000
         End If
 
         Hide()
@@ -875,14 +855,14 @@ Friend Class SagLengthForm
     Private Sub CatenaryModule_Form_FormClosing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
         DrawSagLines = SagLinesCheck.Checked
 
-        DrawOneFourthSagLines = DrawSagLinesCheck.Checked
+        DrawOneFourthSagLines = OneFourthSagLinesCheck.Checked
     End Sub
 
     Private Shared Sub UpdateThermalSag()
 
-        Checkpoints3DTo2D(SpanPoints)
+        KeepFirstTwoPoints(SpanPoints)
 
-        Checkpoints3DTo2D(SourcePoints)
+        KeepFirstTwoPoints(SourcePoints)
 
         OtherPoints.Clear()
 
@@ -893,7 +873,7 @@ Friend Class SagLengthForm
     ''' <summary>
     ''' Trims the list in place, so every reference to the same list sees only the first two points.
     ''' </summary>
-    Private Shared Sub Checkpoints3DTo2D(pointList As List(Of Point3d))
+    Private Shared Sub KeepFirstTwoPoints(pointList As List(Of Point3d))
 
         If pointList Is Nothing Then Exit Sub
 
@@ -927,7 +907,7 @@ Friend Class SagLengthForm
     End Sub
 
     Private Sub SagLinesCheck_CheckedChanged(sender As Object, e As EventArgs) Handles SagLinesCheck.CheckedChanged
-        DrawSagLinesCheck.Enabled = SagLinesCheck.Checked
+        OneFourthSagLinesCheck.Enabled = SagLinesCheck.Checked
     End Sub
 
     ''' <summary>
@@ -938,27 +918,23 @@ Friend Class SagLengthForm
         Hide()
         DialogResult = DialogResult.Cancel
 
-        Dim czz As Double
-
-        czz = Val(DiameterBox.Text)
-
-        Diameter = czz
+        Diameter = Val(DiameterBox.Text)
 
         DrawSagLines = SagLinesCheck.Checked
 
-        DrawOneFourthSagLines = DrawSagLinesCheck.Checked
+        DrawOneFourthSagLines = OneFourthSagLinesCheck.Checked
 
         IsCancelled = True
     End Sub
 
     ''' <summary>
     ''' Picks the first span end, one intermediate point and the second span end. A successful run
-    ''' stores the last end in cmPoint, so the next call with countRun False starts from it.
+    ''' stores the last end in nextStartPoint, so the next call with countRun False starts from it.
     ''' countRun True or any cancelled prompt breaks that chain.
     ''' </summary>
     Public Shared Function PickPoints(countRun As Boolean) As System.Windows.Forms.DialogResult
 
-        If countRun Then cmPoint = Nothing
+        If countRun Then nextStartPoint = Nothing
 
         Dim da As Document = Bricscad.ApplicationServices.Application.DocumentManager.MdiActiveDocument
 
@@ -979,17 +955,17 @@ Friend Class SagLengthForm
 
         Dim lhPoint As Point3d
 
-        If Not cmPoint.HasValue Then
+        If Not nextStartPoint.HasValue Then
             daPt = ed.GetPoint(pp)
             If daPt.Status <> PromptStatus.OK Then
-                cmPoint = Nothing
+                nextStartPoint = Nothing
                 Return System.Windows.Forms.DialogResult.Cancel
             End If
             lhPoint = daPt.Value
             SpanPoints.Add(lhPoint)
         Else
-            lhPoint = cmPoint.Value
-            SpanPoints.Add(cmPoint.Value)
+            lhPoint = nextStartPoint.Value
+            SpanPoints.Add(nextStartPoint.Value)
         End If
 
         pp.UseBasePoint = True
@@ -1017,7 +993,7 @@ Friend Class SagLengthForm
                 lhPoint = daPt.Value
                 SpanPoints.Add(lhPoint)
 
-                cmPoint = lhPoint
+                nextStartPoint = lhPoint
 
                 RecomputeSpan()
 
@@ -1027,7 +1003,7 @@ Friend Class SagLengthForm
             End If
         End If
 
-        cmPoint = Nothing
+        nextStartPoint = Nothing
 
         Return System.Windows.Forms.DialogResult.Cancel
     End Function
