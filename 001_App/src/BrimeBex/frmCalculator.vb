@@ -43,7 +43,6 @@ Public Class frmCalculator
 
     Public Shared Function CalculateThermalSag(ByVal thermalArgs As ThermalArgs, ByVal topPo1 As Point3d, ByVal topPo2 As Point3d) As Double
         Dim v As Vector3d = topPo1.GetVectorTo(topPo2)
-        Dim z As Double = v.Z
         Dim span As Double = Sqrt(v.X ^ 2 + v.Y ^ 2) / 1000
 
         ' The sag in metres is scaled back by 1000 to match the span conversion above.
@@ -181,8 +180,7 @@ Public Class frmCalculator
     End Sub
 
     Private Sub AddNumericTextBox(ByVal txt As TextBox)
-        Dim _nb = New NumericTextBox(txt)
-        _numericTextBoxes.Add(_nb)
+        _numericTextBoxes.Add(New NumericTextBox(txt))
     End Sub
 
     Private Sub SaveSettings()
