@@ -1,7 +1,7 @@
 Imports Teigha.DatabaseServices
 Imports Teigha.Runtime
 Imports App.Startup
-Imports BCB = App.Text.StringTable
+Imports App.Text
 
 Namespace BrimeBex
 Public Class md_Commands
@@ -57,20 +57,20 @@ Public Class md_Commands
     <LispFunctionAttribute("l+GetCatenaryInput")>
     Public Shared Function lisp_GetCatenary(args As ResultBuffer) As Object
 
-        Dim Start, DoNothing As Boolean
+        Dim Start, Architectural As Boolean
         If Not args Is Nothing Then
             Dim parray() As TypedValue = args.AsArray
             Try : Start = CBool(parray(0).Value) : Catch : End Try
             ' The second argument sets UseArchitectureUnits and defaults to False when missing or
             ' unreadable.
-            Try : DoNothing = CBool(parray(1).Value) : Catch : End Try
+            Try : Architectural = CBool(parray(1).Value) : Catch : End Try
         End If
 
         Dim f As New SagLengthForm
 
         With f
             .CountRuns = Start
-            .UseArchitectureUnits = DoNothing
+            .UseArchitectureUnits = Architectural
 
             .CustomIcon = .Icon
 
@@ -120,7 +120,7 @@ Public Class md_Commands
 
                         My.Settings.Diameter = .Diameter
                         My.Settings.Save()
-                        Return New TypedValue(5005, BCB.GetFragment153())
+                        Return New TypedValue(5005, StringTable.GetFragment153())
 
                     Else
                         Return New TypedValue(5019) 'Lisp nil 

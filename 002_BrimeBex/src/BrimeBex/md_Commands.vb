@@ -14,13 +14,13 @@ Public Class md_Commands
   <Autodesk.AutoCAD.Runtime.LispFunction("l+GetCatenaryInputALT")>
   Public Shared Function lisp_GetCatenaryALT(args As ResultBuffer) As Object
     Dim bReturn As Object = New TypedValue(5019)
-    Dim bFromLisp As Boolean
+    Dim bCountRun As Boolean
     If args IsNot Nothing Then
       Dim parameterArray() As TypedValue = args.AsArray()
-      ' A missing or non-boolean first argument leaves bFromLisp False.
-      Try : bFromLisp = CBool(parameterArray(0).Value) : Catch : End Try
+      ' A missing or non-boolean first argument leaves bCountRun False.
+      Try : bCountRun = CBool(parameterArray(0).Value) : Catch : End Try
     End If
-    Dim iRes As DialogResult = SagLengthForm.PickPoints(bFromLisp)
+    Dim iRes As DialogResult = SagLengthForm.PickPoints(bCountRun)
     If iRes = DialogResult.OK Then
       ' Zeros fill the argument slots that l+GetCatenaryInput returns; this table has no elevation
       ' entry.
@@ -31,24 +31,24 @@ Public Class md_Commands
   <Autodesk.AutoCAD.Runtime.LispFunction("l+GetCatenaryInput")>
   Public Shared Function lisp_GetCatenary(args As ResultBuffer) As Object
     Dim bReturn As Object = New TypedValue(5019)
-    Dim bExtendedInput As Boolean
-    Dim bFromLisp As Boolean
+    Dim bCountRuns As Boolean
+    Dim bUseArchitectureUnits As Boolean
     If args IsNot Nothing Then
       Dim parameterArray() As TypedValue = args.AsArray()
       ' Each argument is read separately, so a bad second one keeps the first.
       Try
-        bExtendedInput = CBool(parameterArray(0).Value)
+        bCountRuns = CBool(parameterArray(0).Value)
       Catch
       End Try
       Try
-        bFromLisp = CBool(parameterArray(1).Value)
+        bUseArchitectureUnits = CBool(parameterArray(1).Value)
       Catch
       End Try
     End If
 
     Dim tmp As New SagLengthForm
-    tmp.CountRuns = bExtendedInput
-    tmp.UseArchitectureUnits = bFromLisp
+    tmp.CountRuns = bCountRuns
+    tmp.UseArchitectureUnits = bUseArchitectureUnits
     tmp.CustomIcon = tmp.Icon
 
     Dim iRes As DialogResult = Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(tmp)
@@ -61,8 +61,8 @@ Public Class md_Commands
             .Increment, .Diameter, CInt(.OtherArgumentType), SagLengthForm.SourcePoints, SagLengthForm.OtherSourcePoints, SagLengthForm.CommandRunCount, SagLengthForm.DrawSagLines, SagLengthForm.DrawOneFourthSagLines}
         ' Settings are saved only on OK, apart from the diameter saved on a gallery exit.
         With My.Settings
-          .ArgumentType = CInt(tmp.SelectedArgumentType)
-          .ArgumentTypeOther = CInt(tmp.OtherArgumentType)
+          .ArgumentType = tmp.SelectedArgumentType
+          .ArgumentTypeOther = tmp.OtherArgumentType
           .ArgumentValue = tmp.ArgumentValue
           .NumberOfLines = tmp.LineCount
           .Increment = tmp.Increment
